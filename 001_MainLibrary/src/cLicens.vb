@@ -238,7 +238,6 @@ Partial Public Class cLicens
             Try
                 sStartDay = oRD.GetValue("CLSID").ToString
                 sStartDay = System.Text.Encoding.ASCII.GetString(Convert.FromBase64String(sStartDay))
-                sStartDay = sStartDay.Substring(5)
             Catch
                 sStartDay = ""
             End Try

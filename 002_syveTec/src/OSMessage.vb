@@ -13,6 +13,9 @@ Public Class OSMessage
         osIMPORT_LOW
         osIMPORT_MEDIUM
         osIMPORT_HIGH
+        General = osIMPORT_LOW
+        Information = osIMPORT_MEDIUM
+        Headline = osIMPORT_HIGH
     End Enum
 
 #End Region

@@ -32,6 +32,8 @@ Partial Public Class OSNotifier
     Public Enum MessageDisplayTypeConstants
         osStatic
         osFromRightToLeft
+        Label = osStatic
+        utScroll = osFromRightToLeft
     End Enum
 
 #End Region

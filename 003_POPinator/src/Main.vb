@@ -28,6 +28,7 @@ Partial Module Main
 
         Application.EnableVisualStyles()
         Application.DoEvents()
+        InitUIThread()
 
         If ShareWare.CheckMustExit(True) = True Then Exit Sub
 
@@ -160,10 +161,12 @@ Partial Module Main
     End Sub
 
     Private Sub MenuEndApplication(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If myFrmMail IsNot Nothing Then myFrmMail.osExit = True
         Application.Exit()
     End Sub
 
     Private Sub myThreadMsg_ThreadsEnd() Handles myThreadMsg.ThreadsEnd
+        If InvokeOnUIThread(AddressOf myThreadMsg_ThreadsEnd) Then Exit Sub
         If Not myFrmMail Is Nothing AndAlso myFrmMail.Visible Then
             myFrmMail.Focus()
             myFrmMail.Data_show()
@@ -183,6 +186,7 @@ Partial Module Main
 
     Public Sub ThreadMessage(ByVal ThreadName As String, ByVal Msg As String, ByVal ServerMeldung As String)
         If ThreadName Is Nothing Then Exit Sub
+        If InvokeOnUIThread(Sub() ThreadMessage(ThreadName, Msg, ServerMeldung)) Then Exit Sub
 
         SyncLock GetType(clsThreadMsg)
             Select Case Msg

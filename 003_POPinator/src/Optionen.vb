@@ -75,4 +75,27 @@ Module Optionen
         AppSetting.SaveXML()
     End Sub
 
+    ''' <summary>
+    ''' Reads the settings from their XML file and the accounts from Servers.xml, and builds Servers.
+    ''' </summary>
+    Public Sub ReloadOption()
+        If IO.File.Exists(AppSetting.XMLFileName) Then
+            Using reader As New IO.StreamReader(AppSetting.XMLFileName)
+                AppSetting = CType(New Xml.Serialization.XmlSerializer(GetType(Settings)).Deserialize(reader), Settings)
+            End Using
+        End If
+        ServerSettings = New colPOP3ServerSettingList(True)
+        BuildServers()
+    End Sub
+
+    ''' <summary>
+    ''' One clsPOP3Server per account of ServerSettings; each ends its check through Main.CheckEnded.
+    ''' </summary>
+    Public Sub BuildServers()
+        Servers = New colPOP3ServerList
+        For Each setting As clsPOP3ServerSetting In ServerSettings
+            Servers.Add(New clsPOP3Server(AddressOf CheckEnded) With {.ServerSettings = setting})
+        Next
+    End Sub
+
 End Module

@@ -12,7 +12,7 @@ Public Class clsAutoStart
   ''' </summary>
   Public StartupPath As String = ExecutablePath & " " & MainLibrary.AppSettings.GetString("StartHidden", "/hiden")
 
-  Private Reg As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+  Private Reg As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
 
   Public Sub New()
 

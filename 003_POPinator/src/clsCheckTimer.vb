@@ -90,6 +90,7 @@ Public Class clsCheckTimer
   ''' System.Timers raises this on a thread-pool thread, not the UI thread.
   ''' </summary>
   Private Sub _Timer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles _Timer.Elapsed
+    If InvokeOnUIThread(Sub() _Timer_Elapsed(sender, e)) Then Exit Sub
     _CurInterval += 1
     If _CurInterval >= _EndInterval Then
       Timerstatus = myEnums.TimerStatus.checked
@@ -98,6 +99,7 @@ Public Class clsCheckTimer
     Else
       Timerstatus = myEnums.TimerStatus.running
     End If
+    RaiseEvent TimerCheckMessage(Me.ToString)
   End Sub
 
   ''' <summary>

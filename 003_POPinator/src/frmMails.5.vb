@@ -99,6 +99,7 @@ Partial Public Class frmMails
     End Sub
 
     Private Sub mnuDatei_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDatei_Exit.Click, btn_OFF.Click
+        osExit = True
         Application.Exit()
     End Sub
 

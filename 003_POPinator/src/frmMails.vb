@@ -60,7 +60,7 @@ Partial Public Class frmMails
 	''' <summary>
 	''' Starts False for each new form instance.
 	''' </summary>
-	Private osExit As Boolean = False
+	Friend osExit As Boolean = False
 	''' <summary>
 	''' Six spaces kept as a constant so every use gets the same width.
 	''' </summary>

@@ -508,7 +508,7 @@ Public Class ucListView
                     ' the size passed is twice the bitmap's, e.g. 32 by 32 becomes 64 by 64.
                     GS.PaintWatermark(g, bm, New Rectangle(0, 0, Me.Width - 5, Me.Height - 20), New Size(bm.Width * 2, bm.Height * 2), ContentAlignment.BottomRight)
 
-                    GS.WriteText(g, Me.NoItemsMessage, f, ContentAlignment.MiddleCenter, EOLhelper.VALBEVEXEnums.TextRendering.ClearType, System.Drawing.SystemColors.ControlText, myRec)
+                    GS.WriteText(g, Me.NoItemsMessage, f, ContentAlignment.MiddleCenter, VALBEVEXEnums.TextRendering.ClearType, System.Drawing.SystemColors.ControlText, myRec)
                 Else
                     MyBase.GridLines = Me.GridLines
                 End If
@@ -683,6 +683,7 @@ Public Class ucListView
         LVFI_PARTIAL = &H8
         LVFI_WRAP = &H20
         LVFI_NEARESTXY = &H40
+        SubItems2 = LVFI_STRING
     End Enum
 
     Public Function GetSubItemRect(ByVal iItem As Int32, ByVal iColumn As Int32, Optional ByVal flag As LVIR = LVIR.LVIR_BOUNDS) As Rectangle
