@@ -67,6 +67,8 @@ Public Class clsDecoder
 
   End Sub
 
+  Private Shared ReadOnly Latin1 As System.Text.Encoding = System.Text.Encoding.GetEncoding(28591)
+
   Private Function encrypt(ByVal encodedString As String) As String
     Dim memBuffer As Integer = 1024 * 1024
     Dim DecodeBytes() As Byte
@@ -85,8 +87,9 @@ Public Class clsDecoder
       ' Each line is decoded and then followed by a newline, so the result always ends with one.
       Case "q", "Q"
 
-        Dim stMem As New System.IO.MemoryStream(System.Text.Encoding.Default.GetBytes(encodedString))
-        Dim strmRead As New System.IO.StreamReader(stMem, System.Text.Encoding.Default, True, memBuffer)
+        ' Latin-1 maps each byte to the character of the same code and back; "_" stands for a space.
+        Dim stMem As New System.IO.MemoryStream(Latin1.GetBytes(encodedString.Replace("_", " ")))
+        Dim strmRead As New System.IO.StreamReader(stMem, Latin1, True, memBuffer)
 
         Dim sBuffer As String = strmRead.ReadLine
         Dim sb As New System.Text.StringBuilder
@@ -95,7 +98,7 @@ Public Class clsDecoder
           sBuffer = strmRead.ReadLine
         End While
         stMem.Close()
-        DecodeBytes = System.Text.Encoding.Default.GetBytes(sb.ToString)
+        DecodeBytes = Latin1.GetBytes(sb.ToString)
     End Select
     ' The charset name comes from the encoded word; a name GetEncoding does not know throws.
     Return System.Text.Encoding.GetEncoding(Me.m_isCharSet).GetString(DecodeBytes)
@@ -120,7 +123,7 @@ Public Class clsDecoder
         ' Accepted only when the digits come back unchanged from Hex$, which is uppercase. So
         ' "=3D" decodes, while "=3d" or "=ZZ" keep the "=" as text.
         If CharString = Hex$(CharVal) Then
-          QPString.Append(Chr(CharVal))
+          QPString.Append(ChrW(CharVal))
           CharIndex = CharIndex + 2
         Else
           QPString.Append(Chars(CharIndex))
