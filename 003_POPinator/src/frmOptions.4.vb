@@ -149,7 +149,7 @@ Partial Public Class frmOptions
     txtServerName.DataBindings.Add("Text", m_ServerSettings, "ServerName")
     txtMailAddres.DataBindings.Add("Text", m_ServerSettings, "eMailAdresse")
     serverPort1.DataBindings.Add("Text", m_ServerSettings, "Port")
-    ServerDelay1.DataBindings.Add("Text", m_ServerSettings, "networkDelay")
+    ServerDelay1.DataBindings.Add("Value", m_ServerSettings, "networkDelay")
     ServerConnect1.DataBindings.Add("Text", m_ServerSettings, "ConnectTry")
     HoverGradientButton_SERVER_Enabled.DataBindings.Add("Selected", m_ServerSettings, "Enabled")
     ' The navigator shares the same CurrencyManager as the bindings above, so moving its position

@@ -15,22 +15,22 @@ Friend Module Dialogs
         Dim busy As Boolean
         Dim timer As New Timer With {.Interval = 150}
         AddHandler timer.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                       If f.GetType.Name = "MessageBoxForm" Then
-                                           Messages.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                                           f.Controls.OfType(Of Button).First(Function(b) b.Text = messageButton).PerformClick()
-                                       ElseIf handle IsNot Nothing AndAlso Not busy AndAlso f.Visible Then
-                                           ' Handed on, so that a window the handler opens is answered by later ticks.
-                                           busy = True
-                                           f.BeginInvoke(Sub()
-                                                             Try
-                                                                 handle(f)
-                                                             Finally
-                                                                 busy = False
-                                                             End Try
-                                                         End Sub)
-                                       End If
+                                   Dim forms As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList
+                                   For Each f As Form In forms.Where(Function(x) x.GetType.Name = "MessageBoxForm").ToList
+                                       Messages.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                       f.Controls.OfType(Of Button).First(Function(b) b.Text = messageButton).PerformClick()
+                                       forms.Remove(f)
                                    Next
+                                   If handle Is Nothing OrElse busy OrElse forms.Count = 0 Then Return
+                                   ' Handed on, so that a window the handler opens is answered by later ticks.
+                                   busy = True
+                                   forms(0).BeginInvoke(Sub()
+                                                            Try
+                                                                forms.ForEach(handle)
+                                                            Finally
+                                                                busy = False
+                                                            End Try
+                                                        End Sub)
                                End Sub
         timer.Start()
         Try

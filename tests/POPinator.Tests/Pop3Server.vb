@@ -43,6 +43,7 @@ pop3_uidl_format = %08Xu%08Xv
         IO.File.WriteAllText(IO.Path.Combine(Folder, "users"), String.Empty)
         Run("chmod", "-R 755 " & Folder)
         Run("dovecot", "-c " & IO.Path.Combine(Folder, "dovecot.conf"))
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Dispose()
         Dim limit As Date = Now.AddSeconds(20)
         Do
             Try
@@ -88,7 +89,15 @@ pop3_uidl_format = %08Xu%08Xv
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Dim pidFile As String = IO.Path.Combine(Folder, "run", "master.pid")
-        If IO.File.Exists(pidFile) Then Run("kill", IO.File.ReadAllText(pidFile).Trim)
+        If Not IO.File.Exists(pidFile) Then Return
+        ' TERM lets dovecot stop its login processes too, which hold the port.
+        Run("kill", IO.File.ReadAllText(pidFile).Trim)
+        IO.File.Delete(pidFile)
     End Sub
 
+End Class
+
+<CollectionDefinition("POP3")>
+Public Class Pop3Collection
+    Implements ICollectionFixture(Of Pop3Server)
 End Class

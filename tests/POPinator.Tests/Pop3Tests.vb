@@ -1,7 +1,7 @@
 Imports POPinator
 
+<Collection("POP3")>
 Public Class Pop3Tests
-    Implements IClassFixture(Of Pop3Server)
 
     Private ReadOnly Server As Pop3Server
 

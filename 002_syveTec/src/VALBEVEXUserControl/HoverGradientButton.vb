@@ -64,6 +64,10 @@ Namespace VALBEVEXUserControl
                     Next
                 End If
                 Invalidate()
+                ' A bound Selected is written back at once, as a check box's Checked would be.
+                For Each b As Binding In DataBindings
+                    If b.PropertyName = "Selected" Then b.WriteValue()
+                Next
                 RaiseEvent SelectedChanged(Me, EventArgs.Empty)
             End Set
         End Property
