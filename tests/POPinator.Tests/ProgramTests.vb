@@ -84,4 +84,31 @@ Public Class ProgramTests
         If args.Length > 1 Then Assert.True(Tools.ContainsCommand(args(1).ToUpper))
     End Sub
 
+    <Fact>
+    Public Sub TheDefaultMailClientComesFromTheRegistry()
+        Const clients As String = "Software\Clients\Mail"
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(clients, False)
+        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(clients)
+            key.SetValue("", "Testpost")
+            key.CreateSubKey("Testpost\shell\open\command").SetValue("", """/opt/test post/post.exe"" -mail")
+        End Using
+        Assert.Equal("/opt/test post/post.exe", Tools.GetDefaultEMailClient)
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(clients, False)
+    End Sub
+
+    <Fact>
+    Public Sub EveryTimerTickReportsTheTimeLeft()
+        Main.AppSetting.CheckEnabled = True
+        Main.AppSetting.CheckInterval = 5
+        Dim timer As New clsCheckTimer
+        timer.ReStart()
+        Dim reported As New List(Of String)
+        AddHandler timer.TimerCheckMessage, Sub(text) reported.Add(text)
+        Dim tick As Reflection.MethodInfo = GetType(clsCheckTimer).GetMethod("_Timer_Elapsed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        tick.Invoke(timer, New Object() {Nothing, Nothing})
+        tick.Invoke(timer, New Object() {Nothing, Nothing})
+        timer.Wait()
+        Assert.Equal({"Zeit bis zum eMailcheck: 00:04:30", "Zeit bis zum eMailcheck: 00:04:00"}, reported)
+    End Sub
+
 End Class
