@@ -158,7 +158,7 @@ Public Class ucMenuItem
         End If
 
         Dim foreColor As Color = If(Not Enabled, SystemColors.GrayText, If(isSelected, HighLightForeColor, SystemColors.MenuText))
-        Dim sf As New StringFormat With {.LineAlignment = StringAlignment.Center, .HotkeyPrefix = Drawing.Text.HotkeyPrefix.Show}
+        Dim sf As New StringFormat With {.LineAlignment = StringAlignment.Center, .HotkeyPrefix = Drawing.Text.HotkeyPrefix.Show, .FormatFlags = StringFormatFlags.NoWrap}
         Using br As New SolidBrush(foreColor)
             If IsTopLevel Then
                 sf.Alignment = StringAlignment.Center
