@@ -17,9 +17,7 @@ Partial Public Class frmMails
         progress1.Anchor = AnchorStyles.Top Or AnchorStyles.Right
         StatusBar1.Controls.Add(progress1)
 
-        For Each obj As syveTec.ucMenuItem In MainMenu1.MenuItems
-            Optionen.setMenuItems(obj)
-        Next
+        Optionen.setMenuItems()
         If AppSetting.MailFormSize.Width > 0 AndAlso AppSetting.MailFormSize.Height > 0 Then Me.Size = AppSetting.MailFormSize
         Me.Location = AppSetting.MailFormPos
 
