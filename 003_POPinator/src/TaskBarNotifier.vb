@@ -38,12 +38,6 @@ Public Class TaskBarNotifier
         SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.DoubleBuffer, True)
     End Sub
 
-    Public ReadOnly Property TaskbarState() As VALBEVEXTaskbarEnums.TaskbarStates
-        Get
-            Return m_State
-        End Get
-    End Property
-
     ''' <summary>
     ''' The skin sets the size of the window; the transparency colour is left out of it.
     ''' </summary>
