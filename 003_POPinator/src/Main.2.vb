@@ -39,7 +39,8 @@ Partial Module Main
             AppSetting = myFrmOption.Option_AppSettings
             ServerSettings = myFrmOption.Option_ServerList
             Optionen.SaveOption()
-            Optionen.BuildServers()
+            ' Main reads back what was saved, so that the window's later edits stay its own.
+            Optionen.ReloadOption()
             CreateThreadHandler()
             If myFrmMail IsNot Nothing Then
                 myFrmMail.XPanderKontenSetup()

@@ -76,7 +76,8 @@ Module Optionen
     End Sub
 
     ''' <summary>
-    ''' Reads the settings from their XML file and the accounts from Servers.xml, and builds Servers.
+    ''' Reads the settings from their XML file and the accounts from Servers.xml, and builds Servers:
+    ''' one clsPOP3Server per account, each ending its check through Main.CheckEnded.
     ''' </summary>
     Public Sub ReloadOption()
         If IO.File.Exists(AppSetting.XMLFileName) Then
@@ -85,13 +86,6 @@ Module Optionen
             End Using
         End If
         ServerSettings = New colPOP3ServerSettingList(True)
-        BuildServers()
-    End Sub
-
-    ''' <summary>
-    ''' One clsPOP3Server per account of ServerSettings; each ends its check through Main.CheckEnded.
-    ''' </summary>
-    Public Sub BuildServers()
         Servers = New colPOP3ServerList
         For Each setting As clsPOP3ServerSetting In ServerSettings
             Servers.Add(New clsPOP3Server(AddressOf CheckEnded) With {.ServerSettings = setting})

@@ -63,6 +63,7 @@ Public Class clsCheckTimer
     _Timer.Stop()
     _EndInterval = AppSetting.CheckInterval * 2
     Start()
+    RaiseEvent TimerCheckMessage(Me.ToString)
   End Sub
 
   Public Sub Start()

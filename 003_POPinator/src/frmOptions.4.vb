@@ -218,7 +218,11 @@ Partial Public Class frmOptions
       ' RemoveAt on an empty list would fail, so the manager must exist and hold at least one
       ' entry.
       If NavBar1.BindingManager.Count > 0 Then
-        NavBar1.BindingManager.RemoveAt(NavBar1.BindingManager.Position)
+        ' The manager does not move its position back when the list shrinks, so deleting the last
+        ' entry first moves to the one before it.
+        Dim pos As Integer = NavBar1.BindingManager.Position
+        If pos = NavBar1.BindingManager.Count - 1 Then NavBar1.BindingManager.Position = pos - 1
+        NavBar1.BindingManager.RemoveAt(pos)
         Application.DoEvents()
         NavBar1.BindingManager.Refresh()
       End If

@@ -72,6 +72,40 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub CancelAfterApplyKeepsTheAppliedAccounts()
+        Dim frm As frmOptions = OpenOptions(Account("angewandt"))
+        frm.TabMain.SelectedTab = frm.TabMainServer
+        frm.btn_Edit.PerformClick()
+        frm.txtServerName.Text = "verworfen"
+        frm.ValidateChildren()
+
+        frm.btn_Cancel.PerformClick()
+        Optionen.SaveOption()
+
+        Assert.Equal("angewandt", Main.ServerSettings(0).ServerName)
+        Assert.Equal("angewandt", New colPOP3ServerSettingList(True).Item(0).ServerName)
+    End Sub
+
+    <Fact>
+    Public Sub DeletingTheLastAndTheOnlyAccountLeavesTheWindowWorking()
+        Dim frm As frmOptions = OpenOptions(Account("eins"), Account("zwei"), Account("drei"))
+        frm.TabMain.SelectedTab = frm.TabMainServer
+        frm.NavBar1.gotoEnd.PerformClick()
+
+        frm.HoverGradientButton_DEL.PerformClick()
+        frm.NavBar1.gotoPrev.PerformClick()
+        frm.btn_OK.PerformClick()
+        Assert.Equal(New String() {"eins", "zwei"}, New colPOP3ServerSettingList(True).Cast(Of clsPOP3ServerSetting).Select(Function(s) s.ServerName))
+
+        frm = OpenOptions(Account("allein"))
+        frm.TabMain.SelectedTab = frm.TabMainServer
+        frm.HoverGradientButton_DEL.PerformClick()
+        frm.NavBar1.gotoFirst.PerformClick()
+        frm.btn_OK.PerformClick()
+        Assert.True(frm.IsDisposed OrElse Not frm.Visible)
+    End Sub
+
+    <Fact>
     Public Sub AccountTestMarksOnlyAWorkingAccountTested()
         Server.AddMailbox("options")
         Dim good As clsPOP3ServerSetting = Account("options")
