@@ -2,8 +2,7 @@ Option Strict On
 Option Explicit On 
 
 ''' <summary>
-''' Ordered list of OSMessage items. OSNotifier reads it by position when rotating messages, and
-''' empties it when another collection is shown in its place.
+''' Ordered list of OSMessage items. OSNotifier reads it by position when rotating messages.
 ''' </summary>
 Public Class OSMessages
     Inherits CollectionBase
@@ -29,8 +28,7 @@ Public Class OSMessages
             .Text = Text
             .Importance = Importance
             .Link = Link
-            ' List.Add appends, so Index becomes this item's list position. The key-based setter
-            ' uses Index as that position.
+            ' List.Add appends, so Index becomes this item's list position when it is added.
             .Index = List.Count
             .Key = Key
         End With
@@ -51,7 +49,7 @@ Public Class OSMessages
         End If
     End Function
 
-    Public Sub Remove(ByVal Message As System.Windows.Forms.Message)
+    Public Sub Remove(ByVal Message As OSMessage)
         List.Remove(Message)
 
     End Sub
@@ -71,7 +69,7 @@ Public Class OSMessages
 
     ''' <summary>
     ''' The getter returns Nothing when no key matches. The setter replaces the item at the matched
-    ''' item's Index and does nothing when no key matches.
+    ''' item's position in the list and does nothing when no key matches.
     ''' </summary>
     Default Public Property Item(ByVal Key As String) As OSMessage
         Get
@@ -87,7 +85,7 @@ Public Class OSMessages
             Dim I As OSMessage, Index As Integer = -1
             For Each I In List
                 If I.Key = Key Then
-                    Index = I.Index
+                    Index = List.IndexOf(I)
                     Exit For
                 End If
             Next

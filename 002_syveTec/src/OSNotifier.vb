@@ -269,9 +269,10 @@ Partial Public Class OSNotifier
 
         Dim IconImage As Bitmap = New Bitmap(Me.Width, Me.Height, Imaging.PixelFormat.Format24bppRgb)
         Dim g As Graphics = Graphics.FromImage(IconImage)
+        Dim BackBrush As New SolidBrush(_BackColor)
 
         'Create background rectangle
-        g.FillRectangle(New SolidBrush(_BackColor), 0, 0, IconImage.Width, IconImage.Height)
+        g.FillRectangle(BackBrush, 0, 0, IconImage.Width, IconImage.Height)
 
         ' The icon square is inset 3 pixels on each side. Example: Height 29 gives a 23 by 23
         ' square at (3, 3).
@@ -289,10 +290,14 @@ Partial Public Class OSNotifier
                 g.DrawRectangle(Light, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
                 g.DrawRectangle(Mid, New Rectangle(0, 0, Me.Width, Me.Height))
                 g.DrawRectangle(Dark, New Rectangle(1, 1, Me.Width - 2, Me.Height - 2))
+                Light.Dispose()
+                Mid.Dispose()
+                Dark.Dispose()
 
             Case System.Windows.Forms.BorderStyle.FixedSingle
                 Dim Light As New Pen(SystemColors.ControlLightLight, 1)
                 g.DrawRectangle(Light, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+                Light.Dispose()
         End Select
 
         ' The designer shows the first icon that is set, and no text.
@@ -312,7 +317,7 @@ Partial Public Class OSNotifier
                         If Not IsNothing(_LowPriorityIcon) Then
                             g.DrawIcon(_LowPriorityIcon, ImportanceRectangle)
                             pnlTextArea.Left = ImportanceRectangle.Left + ImportanceRectangle.Width + 3
-                            pnlTextArea.Width = (Me.Width - ImportanceRectangle.Left) + _
+                            pnlTextArea.Width = (Me.Width - ImportanceRectangle.Left) - _
                                                 ImportanceRectangle.Width - 6
                         Else
                             pnlTextArea.Left = 3
@@ -323,7 +328,7 @@ Partial Public Class OSNotifier
                         If Not IsNothing(_MediumPriorityIcon) Then
                             g.DrawIcon(_MediumPriorityIcon, ImportanceRectangle)
                             pnlTextArea.Left = ImportanceRectangle.Left + ImportanceRectangle.Width + 3
-                            pnlTextArea.Width = (Me.Width - ImportanceRectangle.Left) + ImportanceRectangle.Width - 6
+                            pnlTextArea.Width = (Me.Width - ImportanceRectangle.Left) - ImportanceRectangle.Width - 6
                         Else
                             pnlTextArea.Left = 3
                             pnlTextArea.Width = Me.Width - 6
@@ -333,7 +338,7 @@ Partial Public Class OSNotifier
                         If Not IsNothing(_HighPriorityIcon) Then
                             g.DrawIcon(_HighPriorityIcon, ImportanceRectangle)
                             pnlTextArea.Left = ImportanceRectangle.Left + ImportanceRectangle.Width + 3
-                            pnlTextArea.Width = (Me.Width - ImportanceRectangle.Left) + _
+                            pnlTextArea.Width = (Me.Width - ImportanceRectangle.Left) - _
                                 ImportanceRectangle.Width - 6
                         Else
                             pnlTextArea.Left = 3
@@ -349,6 +354,8 @@ Partial Public Class OSNotifier
 
                 End Select
                 e.Graphics.DrawImage(IconImage, 0, 0)
+                g.Dispose()
+                IconImage.Dispose()
 
                 IconImage = New Bitmap(pnlTextArea.Width, pnlTextArea.Height, Imaging.PixelFormat.Format24bppRgb)
 
@@ -381,7 +388,7 @@ Partial Public Class OSNotifier
                 End If
 
                 ' Filling from -1 to Width + 1 also covers anti-aliased pixels at the edges.
-                g.FillRectangle(New SolidBrush(_BackColor), -1, -1, IconImage.Width + 1, IconImage.Height + 1)
+                g.FillRectangle(BackBrush, -1, -1, IconImage.Width + 1, IconImage.Height + 1)
 
                 If Not IsNothing(_CurrentMessage) Then
 
@@ -394,17 +401,24 @@ Partial Public Class OSNotifier
                     Dim DrawingHere As New PointF((CSng(_CurrentLeftPosition)), CSng(yPosition))
 
                     'Message
-                    g.DrawString(_CurrentMessage.Text, pnlTextArea.Font, _
-                        New SolidBrush(_ForeColor), DrawingHere)
+                    Using TextBrush As New SolidBrush(_ForeColor)
+                        g.DrawString(_CurrentMessage.Text, pnlTextArea.Font, _
+                            TextBrush, DrawingHere)
+                    End Using
 
                     ' pnlTextArea is a child control covering the text area, so the text is drawn
                     ' straight onto the panel's own surface.
-                    pnlTextArea.CreateGraphics.DrawImage(IconImage, 0, 0)
+                    Using PanelGraphics As Graphics = pnlTextArea.CreateGraphics
+                        PanelGraphics.DrawImage(IconImage, 0, 0)
+                    End Using
                 End If
             Else
                 e.Graphics.DrawImage(IconImage, 0, 0)
             End If
         End If
+        g.Dispose()
+        IconImage.Dispose()
+        BackBrush.Dispose()
 
     End Sub
 
@@ -421,9 +435,9 @@ Partial Public Class OSNotifier
 
     Public Sub DisplayMessages(ByVal Messages As OSMessages)
 
-        'Clear out old messages
+        'Let go of the old messages; the caller's collection stays as it is
         If Not IsNothing(_OSMessages) Then
-            _OSMessages.Clear()
+            _OSMessages = Nothing
         End If
 
         If Not IsNothing(Messages) Then
@@ -489,10 +503,8 @@ Partial Public Class OSNotifier
 
             If _MessageDisplayType = MessageDisplayTypeConstants.osStatic AndAlso _DisplayingMultipleMessages Then
                 'Display next static message
-                _CurrentMessagePosition += 1
-                ' Wraps back to the first message after the last.
-                If _CurrentMessagePosition > _OSMessages.Count - 1 Then _CurrentMessagePosition = 0
-                _CurrentMessage = _OSMessages(_CurrentMessagePosition)
+                ' Wraps back to the first message after the last and skips ignored ones.
+                _CurrentMessage = GetNextMessage()
                 RaiseEvent MessageChange(_CurrentMessage)
             End If
 
@@ -585,10 +597,11 @@ Partial Public Class OSNotifier
     Private Sub OSNotifier_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pnlTextArea.Click, MyBase.Click
         If MessageIsLink And Not IsNothing(_CurrentMessage) AndAlso Not IsNothing(_CurrentMessage.Link) Then
             Try
-                Dim p As New System.Diagnostics.Process
-                ' The link string is handed to the shell, which opens it with the default handler.
-                p.StartInfo.FileName = _CurrentMessage.Link.ToString
-                p.Start()
+                Using p As New System.Diagnostics.Process
+                    ' The link string is handed to the shell, which opens it with the default handler.
+                    p.StartInfo.FileName = _CurrentMessage.Link.ToString
+                    p.Start()
+                End Using
             Catch ex As Exception
                 Throw ex
             Finally

@@ -115,6 +115,7 @@ Partial Module Main
         f = New frmAbout
         f.RichTextBox1.Rtf = about.RTF
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Public Sub MenuViewEMailsForm(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -181,7 +182,9 @@ Partial Module Main
 
         TimerCheck.ReStart()
 
+        Dim oldIcon As Icon = ni.Icon
         ni.Icon = New System.Drawing.Icon(GetType(Main), "mail.ico")
+        If oldIcon IsNot Nothing Then oldIcon.Dispose()
     End Sub
 
     Public Sub ThreadMessage(ByVal ThreadName As String, ByVal Msg As String, ByVal ServerMeldung As String)

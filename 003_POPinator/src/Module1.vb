@@ -45,7 +45,7 @@ Module Module1
     Public Function ValidEmailAddress(ByVal emailAddress As String) As String
 
         ' Define a regular expression for e-mail addresses.
-        Dim rxEmail As Text.RegularExpressions.Regex = New Text.RegularExpressions.Regex("([a-zA-Z0-9_\-])([a-zA-Z0-9_\-\.]*)@(\[((25[0-5]|2[0-4][0-9]|1[0-9][0-9]|[1-9][0-9]|[0-9])\.){3}|((([a-zA-Z0-9\-]+)\.)+))([a-zA-Z]{2,}|(25[0-5]|2[0-4][0-9]|1[0-9][0-9]|[1-9][0-9]|[0-9])\])", Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Dim rxEmail As Text.RegularExpressions.Regex = New Text.RegularExpressions.Regex("^([a-zA-Z0-9_\-])([a-zA-Z0-9_\-\.]*)@(\[((25[0-5]|2[0-4][0-9]|1[0-9][0-9]|[1-9][0-9]|[0-9])\.){3}|((([a-zA-Z0-9\-]+)\.)+))([a-zA-Z]{2,}|(25[0-5]|2[0-4][0-9]|1[0-9][0-9]|[1-9][0-9]|[0-9])\])$", Text.RegularExpressions.RegexOptions.IgnoreCase)
 
         ' Find matches.
         Dim matchEmail As System.Text.RegularExpressions.Match = rxEmail.Match(emailAddress)

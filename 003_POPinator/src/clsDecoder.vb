@@ -84,7 +84,7 @@ Public Class clsDecoder
         End If
         DecodeBytes = Convert.FromBase64String(encodedString)
 
-      ' Each line is decoded and then followed by a newline, so the result always ends with one.
+      ' Each line is decoded and the lines are joined without a line break, as in the header.
       Case "q", "Q"
 
         ' Latin-1 maps each byte to the character of the same code and back; "_" stands for a space.
@@ -94,7 +94,7 @@ Public Class clsDecoder
         Dim sBuffer As String = strmRead.ReadLine
         Dim sb As New System.Text.StringBuilder
         While Not sBuffer Is Nothing
-          sb.Append(QPDecode(sBuffer.ToCharArray) & vbNewLine)
+          sb.Append(QPDecode(sBuffer.ToCharArray))
           sBuffer = strmRead.ReadLine
         End While
         stMem.Close()
@@ -106,14 +106,15 @@ Public Class clsDecoder
 
   ''' <summary>
   ''' Turns "=XX" into a character. "=0X" takes only the single digit, because Hex$ writes no
-  ''' leading zero, e.g. "=0A" gives "A".
+  ''' leading zero, e.g. "=0A" is read as "A" and gives a line feed. An "=" without two
+  ''' characters after it stays as text.
   ''' </summary>
   Private Function QPDecode(ByVal Chars() As Char) As String
 
     Dim CharIndex, CharVal As Integer
     Dim CharString As String, QPString As New System.Text.StringBuilder
     For CharIndex = 0 To Chars.Length - 1
-      If Chars(CharIndex) = "=" Then
+      If Chars(CharIndex) = "=" AndAlso CharIndex + 2 < Chars.Length Then
         If Chars(CharIndex + 1) = "0" Then
           CharString = Chars(CharIndex + 2)
         Else

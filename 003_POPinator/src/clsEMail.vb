@@ -176,9 +176,11 @@ Public Class clsEMail
     iScore = 0
     m_treffer = String.Empty
 
-    ' A trusted-sender hit returns before MarkToDelete is assigned, so the flag keeps whatever
-    ' value it had.
-    If WhiteList() Then Return
+    ' A trusted-sender hit clears the delete mark, also one set by an earlier test.
+    If WhiteList() Then
+      MarkToDelete = False
+      Return
+    End If
 
     iScore += TestTime()
     iScore += TestRegEx()
@@ -219,13 +221,12 @@ Public Class clsEMail
           Case "SpamAssin1"
             Try
               ' The header line is searched in the body, which holds the raw header text;
-              ' Multiline lets ^ and $ match at each line.
-              Dim oRegex As New Regex("^X-SpamScore: (?<Wert>\d{1,}.*\d*)$", RegexOptions.IgnoreCase Or RegexOptions.Multiline)
+              ' Multiline lets ^ match at each line.
+              Dim oRegex As New Regex("^X-SpamScore: (?<Wert>\d{1,}\.?\d*)", RegexOptions.IgnoreCase Or RegexOptions.Multiline)
               Dim oMatch As Match = oRegex.Match(m_Body)
               If oMatch.Success Then
                 ' The number only decides whether the rule fires. The amount added comes from the
-                ' rule's Priority. A value CSng cannot convert is caught, and the rule then adds
-                ' nothing.
+                ' rule's Priority. Text after the number, e.g. "7 (hoch)", is not part of it.
                 intScore = CSng(oMatch.Groups("Wert").Value)
                 If intScore > 0 Then
                   TestSpamAssin += GetSpamValue(cMailVar.Priority)

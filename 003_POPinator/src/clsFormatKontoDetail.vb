@@ -64,9 +64,9 @@ Public Class clsFormatKontoDetail
         srv = Main.Servers.Find(KontoID)
         If srv Is Nothing Then Me.showAll = True
         Me.ThreadMsg = ThreadMessage
-        ' Only a running thread switches to thread view. A finished one shows the stored account
-        ' values.
-        If ThreadMessage.isRunning Then Me.showThread = True
+        ' Only a running thread of a known account switches to thread view. A finished one shows
+        ' the stored account values.
+        If ThreadMessage.isRunning AndAlso srv IsNot Nothing Then Me.showThread = True
     End Sub
 
     Public ReadOnly Property CaptionText() As String

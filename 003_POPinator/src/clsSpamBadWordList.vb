@@ -257,16 +257,19 @@ Public Class colBadWordList
     End Sub
 
     ''' <summary>
-    ''' Appends to the current contents. File errors are swallowed.
+    ''' Appends to the current contents. File errors are swallowed; a file whose content cannot be
+    ''' read is first kept as a copy with ".bak" added to its name, as a save overwrites it.
     ''' </summary>
     Private Sub LoadXML()
         Try
             If File.Exists(XMLFileName) Then
-                Dim readerU As StreamReader = New StreamReader(XMLFileName)
-                Dim serU As XmlSerializer = New XmlSerializer(Me.GetType())
-                Me.AddRange(CType(serU.Deserialize(readerU), colBadWordList))
-                readerU.Close()
+                Using readerU As StreamReader = New StreamReader(XMLFileName)
+                    Dim serU As XmlSerializer = New XmlSerializer(Me.GetType())
+                    Me.AddRange(CType(serU.Deserialize(readerU), colBadWordList))
+                End Using
             End If
+        Catch ex As InvalidOperationException
+            File.Copy(XMLFileName, XMLFileName & ".bak", True)
         Catch ex As Exception
         End Try
 

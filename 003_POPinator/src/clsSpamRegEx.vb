@@ -237,17 +237,20 @@ Public Class colRegExList
 
     ''' <summary>
     ''' Loaded rules are appended to the current contents. A missing or unreadable file is ignored
-    ''' silently.
+    ''' silently; a file whose content cannot be read is first kept as a copy with ".bak" added to
+    ''' its name, as a save overwrites it.
     ''' </summary>
     Private Sub LoadXML()
         Try
             If File.Exists(XMLFileName) Then
                 Dim serU As XmlSerializer
-                Dim readerU As StreamReader = New StreamReader(XMLFileName)
-                serU = New XmlSerializer(Me.GetType())
-                Me.AddRange(CType(serU.Deserialize(readerU), colRegExList))
-                readerU.Close()
+                Using readerU As StreamReader = New StreamReader(XMLFileName)
+                    serU = New XmlSerializer(Me.GetType())
+                    Me.AddRange(CType(serU.Deserialize(readerU), colRegExList))
+                End Using
             End If
+        Catch ex As InvalidOperationException
+            File.Copy(XMLFileName, XMLFileName & ".bak", True)
         Catch ex As Exception
         End Try
 

@@ -34,7 +34,9 @@ Public Class colPOP3ServerList
     Public Sub CheckKonto(ByVal SRV As clsPOP3Server)
         ' Enabled is true only for accounts that are both switched on and tested.
         If SRV.ServerSettings.Enabled = True Then
+            Dim oldIcon As Icon = Main.ni.Icon
             Main.ni.Icon = New Icon(GetType(Main), "ei0021-16.ico")
+            If oldIcon IsNot Nothing Then oldIcon.Dispose()
 
             Dim TempThread As Thread = New Thread(AddressOf SRV.ConnectAndRefresh)
             ' The thread name is also the status key, so it must match the KontoID used for the

@@ -103,36 +103,36 @@ Public Class colPOP3ServerSettingList
 
     ''' <summary>
     ''' A missing file, or one that cannot be read or parsed, leaves the list empty without an
-    ''' error.
+    ''' error. A file that cannot be parsed is first kept as a copy with ".bak" added to its name,
+    ''' as a save overwrites it.
     ''' </summary>
     Private Sub LoadXML()
         Try
             If IO.File.Exists(XMLFileName()) = True Then
                 Dim X As System.Xml.Serialization.XmlSerializer
-                Dim SR As IO.StreamReader = New IO.StreamReader(XMLFileName())
-                X = New System.Xml.Serialization.XmlSerializer(Me.GetType)
-                ' The serializer builds a second list whose items are appended, so loading into a
-                ' non-empty list keeps the entries already there.
-                Me.AddRange(CType(X.Deserialize(SR), PoPinator.colPOP3ServerSettingList))
-                SR.Close()
-                SR = Nothing
+                Using SR As IO.StreamReader = New IO.StreamReader(XMLFileName())
+                    X = New System.Xml.Serialization.XmlSerializer(Me.GetType)
+                    ' The serializer builds a second list whose items are appended, so loading into
+                    ' a non-empty list keeps the entries already there.
+                    Me.AddRange(CType(X.Deserialize(SR), PoPinator.colPOP3ServerSettingList))
+                End Using
             End If
+        Catch ex As InvalidOperationException
+            IO.File.Copy(XMLFileName(), XMLFileName() & ".bak", True)
         Catch ex As Exception
 
         End Try
     End Sub
 
     ''' <summary>
-    ''' An empty list is never written, so the existing file stays as it was.
+    ''' An empty list is written too, so deleted accounts stay deleted.
     ''' </summary>
     Public Sub SaveXML()
-        If Count > 0 Then
-            Dim X As System.Xml.Serialization.XmlSerializer = New System.Xml.Serialization.XmlSerializer(Me.GetType)
-            Dim SW As IO.StreamWriter = New IO.StreamWriter(XMLFileName())
-            X.Serialize(SW, Me)
-            SW.Close()
-            SW = Nothing
-        End If
+        Dim X As System.Xml.Serialization.XmlSerializer = New System.Xml.Serialization.XmlSerializer(Me.GetType)
+        Dim SW As IO.StreamWriter = New IO.StreamWriter(XMLFileName())
+        X.Serialize(SW, Me)
+        SW.Close()
+        SW = Nothing
     End Sub
 
     Public Function XMLFileName() As String

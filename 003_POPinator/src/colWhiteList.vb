@@ -107,13 +107,13 @@ End Class
   ''' </summary>
   Private Sub LoadXML()
     If File.Exists(XMLFileName) Then
-      Dim tr As TextReader = New StreamReader(XMLFileName)
-      Dim Seri As XmlSerializer = New XmlSerializer(Me.GetType)
-      ' DTDs are prohibited and no resolver is set, so a document carrying a DTD throws instead of
-      ' expanding entities or fetching external files.
-      Dim xr As XmlReader = XmlReader.Create(tr, New XmlReaderSettings With {.DtdProcessing = DtdProcessing.Prohibit, .XmlResolver = Nothing})
-      AddRange(CType(Seri.Deserialize(xr), colWhiteList))
-      tr.Close()
+      Using tr As TextReader = New StreamReader(XMLFileName)
+        Dim Seri As XmlSerializer = New XmlSerializer(Me.GetType)
+        ' DTDs are prohibited and no resolver is set, so a document carrying a DTD throws instead of
+        ' expanding entities or fetching external files.
+        Dim xr As XmlReader = XmlReader.Create(tr, New XmlReaderSettings With {.DtdProcessing = DtdProcessing.Prohibit, .XmlResolver = Nothing})
+        AddRange(CType(Seri.Deserialize(xr), colWhiteList))
+      End Using
     End If
   End Sub
 

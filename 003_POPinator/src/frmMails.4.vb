@@ -216,7 +216,8 @@ Partial Public Class frmMails
                 lvwItem.Remove()
             End If
 
-            If myMail.IsAttachment() Then
+            ' A row removed above has no index any more and gets no image.
+            If myMail.IsAttachment() AndAlso lvwItem.Index > -1 Then
                 lvw1.SetImagesOnItem(lvwItem.Index, clmAtt.Index, 1, True)
             End If
         Next

@@ -610,6 +610,7 @@ Partial Public Class frmMails
             ' MeasureString with the label width wraps the hit list over as many lines as it
             ' needs. The extra 2 px leaves room for the FixedSingle border.
             .Height = Convert.ToInt32(myGraphic.MeasureString(.Text, .Font, .Width).Height) + 2
+            myGraphic.Dispose()
             PosiX += .Height
         End With
 

@@ -49,10 +49,10 @@ Partial Public Class frmOptions
       ' The settings are read from AppSetting.XMLFileName, with defaults used when that file does
       ' not exist. The controls are then filled from them.
       If System.IO.File.Exists(AppSetting.XMLFileName) Then
-        Dim xmlreader As New IO.StreamReader(AppSetting.XMLFileName)
-        Dim useme As New Xml.Serialization.XmlSerializer(GetType(Settings))
-        m_appSettings = CType(useme.Deserialize(xmlreader), Settings)
-        xmlreader.Close()
+        Using xmlreader As New IO.StreamReader(AppSetting.XMLFileName)
+          Dim useme As New Xml.Serialization.XmlSerializer(GetType(Settings))
+          m_appSettings = CType(useme.Deserialize(xmlreader), Settings)
+        End Using
       Else
         m_appSettings = New Settings
       End If
@@ -382,7 +382,9 @@ Partial Public Class frmOptions
 
         Catch ex As Exception
         End Try
+        regSubKey.Close()
       Next
+      regKey.Close()
       ' This is only reached when the registry key exists; otherwise the function returns Nothing,
       ' and ImportKonten appends just a line break.
       msg = String.Format("Es wurden {0} Outlook5 Konten hinzugefügt", count.ToString)
@@ -440,7 +442,9 @@ Partial Public Class frmOptions
             End Try
           End If
         Next
+        regSubKey.Close()
       Next
+      regKey.Close()
       msg = String.Format("Es wurden {0} Outlook 2002/XP Konten hinzugefügt", count.ToString)
       Return msg
     End If
@@ -491,7 +495,9 @@ Partial Public Class frmOptions
           If brtrn Then count = count + 1
 
         End If
+        regSubKey.Close()
       Next
+      regKey.Close()
       msg = String.Format("Es wurden {0} Outlook Express Konten hinzugefügt", count.ToString)
       Return msg
     End If
@@ -584,6 +590,7 @@ Partial Public Class frmOptions
                                                   Color.FromArgb(123, 162, 231), _
                                                   Color.FromArgb(99, 117, 214), LinearGradientMode.ForwardDiagonal)
     e.Graphics.FillRectangle(br, rec)
+    br.Dispose()
 
   End Sub
 

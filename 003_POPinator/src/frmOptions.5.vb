@@ -354,7 +354,6 @@ Partial Public Class frmOptions
                 msgs.Add(HelpMessage(CheckBox_ReShowOnMouseOver))
                 msgs.Add(HelpMessage(CheckBox_MitSound))
                 msgs.Add(HelpMessage(btnNotifyTest))
-                msgs.Add(HelpMessage(btnAutoStart))
                 msgs.Add("Allgemeine Einstellungen - Spamwert Einstellungen", MessageImportanceConstants.Headline, Nothing, "nr5")
                 msgs.Add(XPander1.TooltipText, MessageImportanceConstants.General, Nothing, "nr6")
             Case 1

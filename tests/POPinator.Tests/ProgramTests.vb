@@ -42,6 +42,38 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub ADamagedListFileIsKeptBeforeASaveOverwritesIt()
+        For Each name As String In {"Servers.xml", "BadWords.xml", "Headers.xml"}
+            IO.File.WriteAllText(IO.Path.Combine(Application.StartupPath, name), "<kaputt " & name)
+        Next
+        Optionen.ReloadOption()
+        Main.ServerSettings.SaveXML()
+        Call New colBadWordList(True).SaveXML()
+        Call New colRegExList(True).SaveXML()
+
+        For Each name As String In {"Servers.xml", "BadWords.xml", "Headers.xml"}
+            Assert.Equal("<kaputt " & name, IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, name & ".bak")))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub QEncodedHeaderWordsAreDecodedInTheirLine()
+        Dim header As New clsHeaderArray(1, "Konto") With {.Header = "+OK" & vbCrLf &
+            "From: =?iso-8859-1?Q?Carla_K=F6hler?= <carla@example.org>" & vbCrLf &
+            "Subject: =?iso-8859-1?Q?Rabatt_10=?=" & vbCrLf}
+        Dim mail As clsEMail = header.getHeader("Konto")
+        Assert.Equal("Carla Köhler <carla@example.org>", mail.From)
+        Assert.Equal(" Rabatt 10=", mail.Subject)
+    End Sub
+
+    <Fact>
+    Public Sub ARunningCheckOfAnUnknownAccountShowsTheTotals()
+        Optionen.ReloadOption()
+        Dim detail As New clsFormatKontoDetail(New clsThreadMsg With {.Name = "ID999", .isRunning = True})
+        Assert.Equal("alle Konten", detail.CaptionText)
+    End Sub
+
+    <Fact>
     Public Sub SecurityEncryptsAndDecryptsBack()
         Dim crypt As New Security
         Dim stored As String = crypt.EncryptText("geheim Ä")

@@ -54,7 +54,13 @@ Public Class SpamRuleTests
         Assert.False(friendMail.Spamverdacht)
         Assert.False(friendMail.MarkToDelete)
         Assert.Contains("Freunde Liste", friendMail.SpamTreffer)
-        Assert.True(Tested("kim@other.example", "Angebot").MarkToDelete)
+        Dim marked As clsEMail = Tested("kim@other.example", "Angebot")
+        Assert.True(marked.MarkToDelete)
+
+        ' The sender is trusted later and the test runs again.
+        Main.BadWordList.Add(New clsBadWord("@other.example", SpamPath.WhiteList))
+        marked.SPAMtest()
+        Assert.False(marked.MarkToDelete)
     End Sub
 
     <Fact>

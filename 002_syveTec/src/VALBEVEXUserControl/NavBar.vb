@@ -241,7 +241,7 @@ Namespace VALBEVEXUserControl
         Private mBackColor2 As Color = System.Drawing.Color.FromArgb(129, 169, 226)
         Private mGradient As Drawing2D.LinearGradientMode = Drawing2D.LinearGradientMode.Vertical
 
-        <System.ComponentModel.Browsable(True), System.ComponentModel.DefaultValue(GetType(System.Drawing.Color), "InactiveCaptionText")> _
+        <System.ComponentModel.Browsable(True), System.ComponentModel.DefaultValue(GetType(System.Drawing.Color), "221, 236, 254")> _
         Public Property BackColor1() As Color
             Get
                 Return mBackColor1
@@ -253,7 +253,7 @@ Namespace VALBEVEXUserControl
             End Set
         End Property
 
-        <System.ComponentModel.Browsable(True), System.ComponentModel.DefaultValue(GetType(System.Drawing.Color), "InactiveCaption")> _
+        <System.ComponentModel.Browsable(True), System.ComponentModel.DefaultValue(GetType(System.Drawing.Color), "129, 169, 226")> _
         Public Property BackColor2() As Color
             Get
                 Return mBackColor2
@@ -264,7 +264,7 @@ Namespace VALBEVEXUserControl
             End Set
         End Property
 
-        <System.ComponentModel.Browsable(True), System.ComponentModel.DefaultValue(GetType(Drawing2D.LinearGradientMode), "ForwardDiagonal")> _
+        <System.ComponentModel.Browsable(True), System.ComponentModel.DefaultValue(GetType(Drawing2D.LinearGradientMode), "Vertical")> _
         Public Property Gradient() As Drawing2D.LinearGradientMode
             Get
                 Return mGradient

@@ -255,18 +255,12 @@ Public Class ucListView
         Dim col As Int32
         Dim lvc As LVCOLUMN
         For col = 0 To Me.Columns.Count - 1
-            Dim CenterText As Boolean
-            If Me.Columns(col).TextAlign = HorizontalAlignment.Right Then
-                CenterText = True
-            Else
-                CenterText = False
-            End If
             ' With only the format and image bits in the mask, the zeroed width, order and text
             ' fields below are ignored, so column width and caption stay unchanged.
             lvc.mask = LVCF_FMT Or LVCF_IMAGE
-            ' Only right alignment is carried over: True And 1 = 1 because True is -1, so fmt is
-            ' &H4000 Or 1 = &H4001 for a right-aligned column and &H4000 otherwise.
-            lvc.fmt = LVCF_STRING Or CenterText And 1
+            ' The alignment is carried over: HorizontalAlignment Left 0, Right 1 and Center 2 are the
+            ' values of LVCFMT_LEFT, LVCFMT_RIGHT and LVCFMT_CENTER.
+            lvc.fmt = LVCF_STRING Or Me.Columns(col).TextAlign
             lvc.iImage = colimageIndex
             lvc.cchTextMax = 0
             lvc.cx = 0
@@ -368,11 +362,16 @@ Public Class ucListView
 
             'Wir müssen erst noch herausfinden, auf welche Spalte der Anwender geklickt hat
             'um die Bounding-Rechteck dieser Spalte zu ermitteln.
-            Spalte = 0
-            ' Widths are summed from the left in Columns order. Example: widths 100 and 80, X =
-            ' 150 lies between 100 and 180, so column 1. A point exactly on a boundary or past the
-            ' last column matches none, and the index stays 0.
+            ' The row's left edge moves with the horizontal scrolling.
+            Spalte = lvwItem.Bounds.Left
+            ' Widths are summed from the left in display order. Example: widths 100 and 80, X =
+            ' 150 lies between 100 and 180, so the second column shown. A point exactly on a
+            ' boundary or past the last column matches none, and the index stays 0.
+            Dim Reihenfolge(Me.Columns.Count - 1) As ColumnHeader
             For Each LeSpalte As ColumnHeader In Me.Columns
+                Reihenfolge(LeSpalte.DisplayIndex) = LeSpalte
+            Next
+            For Each LeSpalte As ColumnHeader In Reihenfolge
                 If p.X > Spalte And p.X < Spalte + LeSpalte.Width Then
                     Köperteil = LeSpalte.Index
                     Exit For
@@ -402,8 +401,8 @@ Public Class ucListView
     Protected Overrides Sub OnAfterLabelEdit(ByVal e As System.Windows.Forms.LabelEditEventArgs)
         ' LVFI_STRING asks for an exact but case-insensitive match against all items. A match also
         ' selects and focuses that item, and a rejected rename never reaches AfterLabelEdit
-        ' handlers.
-        If LVFnd(e.Label, LVFI.LVFI_STRING) Then
+        ' handlers. A rename that changes only the case would find the item itself.
+        If String.Compare(e.Label, Me.Items(e.Item).Text, True) <> 0 AndAlso LVFnd(e.Label, LVFI.LVFI_STRING) Then
             MsgBox("Ein Eintrag mit dem von Ihnen geänderten Text ist bereits in der Liste enthalten.", MsgBoxStyle.Information)
             e.CancelEdit = True
         Else
@@ -479,8 +478,7 @@ Public Class ucListView
 
         If msg.Msg = WM_PAINT Then
             ' The empty-list view needs at least one column. Its gradient, logo and message are
-            ' drawn only when GridLines is True; otherwise the base grid lines are only synced to
-            ' the property.
+            ' drawn only when GridLines is True; otherwise the base grid lines follow the property.
             If Me.Items.Count = 0 And Me.Columns.Count > 0 Then
                 If GridLines Then
                     MyBase.GridLines = False
@@ -509,9 +507,14 @@ Public Class ucListView
                     GS.PaintWatermark(g, bm, New Rectangle(0, 0, Me.Width - 5, Me.Height - 20), New Size(bm.Width * 2, bm.Height * 2), ContentAlignment.BottomRight)
 
                     GS.WriteText(g, Me.NoItemsMessage, f, ContentAlignment.MiddleCenter, VALBEVEXEnums.TextRendering.ClearType, System.Drawing.SystemColors.ControlText, myRec)
+                    bm.Dispose()
+                    g.Dispose()
+                    f.Dispose()
                 Else
                     MyBase.GridLines = Me.GridLines
                 End If
+            Else
+                MyBase.GridLines = Me.GridLines
             End If
         End If
 
