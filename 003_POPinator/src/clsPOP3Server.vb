@@ -369,7 +369,7 @@ Public Class clsPOP3Server
             End Try
         End With
     End Sub
-    Private Function Connect(Optional ByRef msg As String = "OK") As Pop3Util
+    Private Function Connect(Optional ByVal msg As String = "OK") As Pop3Util
         Dim pop3 As Pop3Util
         Try
             pop3 = New Pop3Util(ServerSettings.Host, ServerSettings.Port, ServerSettings.networkDelay)

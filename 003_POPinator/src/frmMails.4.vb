@@ -369,10 +369,11 @@ Partial Public Class frmMails
     Private Sub lvw1_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles lvw1.ItemCheck
         Dim myMail As clsEMail = CType(lvw1.Items(e.Index).Tag, clsEMail)
         ' Data_update sets Checked to match MarkToDelete already. This comparison makes that echo
-        ' a no-op, so the handler does not recurse.
+        ' a no-op, so the handler does not recurse. Data_update may take the row out of the list,
+        ' so it runs once the check box has finished with it.
         If myMail.MarkToDelete <> (e.NewValue = CheckState.Checked) Then
             myMail.MarkToDelete = (e.NewValue = CheckState.Checked)
-            Data_update()
+            BeginInvoke(New MethodInvoker(AddressOf Data_update))
         End If
     End Sub
 

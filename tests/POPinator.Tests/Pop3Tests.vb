@@ -95,6 +95,29 @@ Der ganze Text der Mail
     End Sub
 
     <Fact>
+    Public Sub MarkingAMailInTheWantedViewTakesItOutOfThatView()
+        Server.AddMailbox("view", Encoded, Late)
+        LoadAccounts(Account("view"))
+        Assert.True(CheckAndWait(Main.Servers(0)))
+        Main.TimerCheck = New clsCheckTimer
+        Main.MenuViewEMailsForm(Nothing, Nothing)
+        Dim frm As frmMails = Main.myFrmMail
+        Try
+            frm.grdButton_Show_OK.PerformClick()
+            Assert.Equal(2, frm.lvw1.Items.Count)
+
+            frm.lvw1.Items(0).Checked = True
+            Application.DoEvents()
+
+            Assert.Equal(1, frm.lvw1.Items.Count)
+            Assert.Equal(1, Main.Servers.Mark2Del)
+        Finally
+            Main.myFrmMail = Nothing
+            frm.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AccountTestTellsRightFromWrong()
         Server.AddMailbox("tester")
         Dim right As New clsPOP3Server(Nothing) With {.ServerSettings = Account("tester")}
