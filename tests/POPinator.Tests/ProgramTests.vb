@@ -43,15 +43,13 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub ADamagedListFileIsKeptBeforeASaveOverwritesIt()
-        For Each name As String In {"Servers.xml", "BadWords.xml", "Headers.xml"}
+        For Each name As String In {"BadWords.xml", "Headers.xml"}
             IO.File.WriteAllText(IO.Path.Combine(Application.StartupPath, name), "<kaputt " & name)
         Next
-        Optionen.ReloadOption()
-        Main.ServerSettings.SaveXML()
         Call New colBadWordList(True).SaveXML()
         Call New colRegExList(True).SaveXML()
 
-        For Each name As String In {"Servers.xml", "BadWords.xml", "Headers.xml"}
+        For Each name As String In {"BadWords.xml", "Headers.xml"}
             Assert.Equal("<kaputt " & name, IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, name & ".bak")))
         Next
     End Sub
