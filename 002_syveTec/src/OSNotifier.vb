@@ -435,9 +435,9 @@ Partial Public Class OSNotifier
 
     Public Sub DisplayMessages(ByVal Messages As OSMessages)
 
-        'Let go of the old messages; the caller's collection stays as it is
+        'Let go of the old messages for an empty list; the caller's collection stays as it is
         If Not IsNothing(_OSMessages) Then
-            _OSMessages = Nothing
+            _OSMessages = New OSMessages
         End If
 
         If Not IsNothing(Messages) Then
