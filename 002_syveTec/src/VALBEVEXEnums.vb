@@ -4,7 +4,7 @@
 Public Class VALBEVEXEnums
 
     ''' <summary>
-    ''' Text rendering quality used by GS.WriteText.
+    ''' Text rendering quality used by DrawingHelper.WriteText.
     ''' </summary>
     Public Enum TextRendering
         ClearType

@@ -132,7 +132,7 @@ Public Class ucMenuItem
             g.FillRectangle(br, r)
         End Using
         If Not IsTopLevel Then
-            GS.PaintGradientRectangle(g, r.Left, r.Top, IconWidth, r.Height, SystemColors.ControlLightLight, SystemColors.Control, SideBarGradientStyle)
+            DrawingHelper.PaintGradientRectangle(g, r.Left, r.Top, IconWidth, r.Height, SystemColors.ControlLightLight, SystemColors.Control, SideBarGradientStyle)
         End If
 
         If Text = "-" Then
@@ -146,7 +146,7 @@ Public Class ucMenuItem
             Dim hr As Rectangle = If(IsTopLevel OrElse ShowHiliteOverSideBar, r, New Rectangle(r.Left + IconWidth, r.Top, r.Width - IconWidth, r.Height))
             hr.Width -= 1 : hr.Height -= 1
             If HighLightScheme = HighLightColorDrawStyle.Gradient Then
-                GS.PaintGradientRectangle(g, hr.Left, hr.Top, hr.Width, hr.Height, HiliteGradientColor1, HiliteGradientColor2, HiLiteGradientStyle)
+                DrawingHelper.PaintGradientRectangle(g, hr.Left, hr.Top, hr.Width, hr.Height, HiliteGradientColor1, HiliteGradientColor2, HiLiteGradientStyle)
             Else
                 Using br As New SolidBrush(Color.FromArgb(182, 189, 210))
                     g.FillRectangle(br, hr)

@@ -138,17 +138,17 @@ Namespace VALBEVEXUserControl
             Dim hover As Boolean = m_Hover AndAlso Enabled
 
             If m_Selected Then
-                GS.PaintGradientRectangle(g, 0, 0, rect.Width, rect.Height, SelectedColor1, SelectedColor2, GradientMode)
+                DrawingHelper.PaintGradientRectangle(g, 0, 0, rect.Width, rect.Height, SelectedColor1, SelectedColor2, GradientMode)
             ElseIf hover Then
-                GS.PaintGradientRectangle(g, 0, 0, rect.Width, rect.Height, BackColor2, BackColor1, GradientMode)
+                DrawingHelper.PaintGradientRectangle(g, 0, 0, rect.Width, rect.Height, BackColor2, BackColor1, GradientMode)
             Else
-                GS.PaintGradientRectangle(g, 0, 0, rect.Width, rect.Height, BackColor1, BackColor2, GradientMode)
+                DrawingHelper.PaintGradientRectangle(g, 0, 0, rect.Width, rect.Height, BackColor1, BackColor2, GradientMode)
             End If
 
             Dim img As Image = If(m_Selected AndAlso ImageSelected IsNot Nothing, ImageSelected, Image)
             Dim textRect As New RectangleF(2, 0, rect.Width - 4, rect.Height)
             If img IsNot Nothing Then
-                Dim p As Point = GS.AlignedPoint(Rectangle.Inflate(rect, -2, -2), img.Size, ImageAlign)
+                Dim p As Point = DrawingHelper.AlignedPoint(Rectangle.Inflate(rect, -2, -2), img.Size, ImageAlign)
                 If Enabled Then
                     g.DrawImage(img, p.X, p.Y, img.Width, img.Height)
                 Else
@@ -160,7 +160,7 @@ Namespace VALBEVEXUserControl
                 End Select
             End If
 
-            GS.WriteText(g, Text, Font, TextAlign, TextQuality, If(Enabled, ForeColor, SystemColors.GrayText), textRect)
+            DrawingHelper.WriteText(g, Text, Font, TextAlign, TextQuality, If(Enabled, ForeColor, SystemColors.GrayText), textRect)
 
             If (m_Selected AndAlso BorderSelected) OrElse (Not m_Selected AndAlso hover AndAlso BorderHover) OrElse (Not m_Selected AndAlso Not hover AndAlso BorderNormal) Then
                 Using p As New Pen(If(hover, SystemColors.Highlight, SystemColors.ControlDark))
@@ -205,7 +205,7 @@ Namespace VALBEVEXUserControl
         End Sub
 
         Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
-            GS.PaintGradientRectangle(e.Graphics, 0, 0, Width, Height, BackColor1, BackColor2, GradientMode)
+            DrawingHelper.PaintGradientRectangle(e.Graphics, 0, 0, Width, Height, BackColor1, BackColor2, GradientMode)
             If Border Then ControlPaint.DrawBorder(e.Graphics, ClientRectangle, SystemColors.ControlDark, ButtonBorderStyle.Solid)
         End Sub
 
@@ -226,7 +226,7 @@ Namespace VALBEVEXUserControl
         End Sub
 
         Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
-            GS.PaintGradientRectangle(e.Graphics, 0, 0, Width, Height, BackColor1, BackColor2, Gradient)
+            DrawingHelper.PaintGradientRectangle(e.Graphics, 0, 0, Width, Height, BackColor1, BackColor2, Gradient)
         End Sub
 
     End Class

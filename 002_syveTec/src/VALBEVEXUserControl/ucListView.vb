@@ -499,14 +499,14 @@ Public Class ucListView
                     Dim g As Graphics = MyBase.CreateGraphics
                     g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
 
-                    GS.PaintGradientRectangle(g, 0, 0, Me.Width, Me.Height, Color.WhiteSmoke, Color.FromArgb(129, 169, 226), Drawing2D.LinearGradientMode.ForwardDiagonal)
+                    DrawingHelper.PaintGradientRectangle(g, 0, 0, Me.Width, Me.Height, Color.WhiteSmoke, Color.FromArgb(129, 169, 226), Drawing2D.LinearGradientMode.ForwardDiagonal)
 
                     Dim bm As Image = clsRes.GetDLLEmbeddedBitmap("valbevex.png")
                     ' The logo area is inset 5 pixels from the right and 20 from the bottom, and
                     ' the size passed is twice the bitmap's, e.g. 32 by 32 becomes 64 by 64.
-                    GS.PaintWatermark(g, bm, New Rectangle(0, 0, Me.Width - 5, Me.Height - 20), New Size(bm.Width * 2, bm.Height * 2), ContentAlignment.BottomRight)
+                    DrawingHelper.PaintWatermark(g, bm, New Rectangle(0, 0, Me.Width - 5, Me.Height - 20), New Size(bm.Width * 2, bm.Height * 2), ContentAlignment.BottomRight)
 
-                    GS.WriteText(g, Me.NoItemsMessage, f, ContentAlignment.MiddleCenter, VALBEVEXEnums.TextRendering.ClearType, System.Drawing.SystemColors.ControlText, myRec)
+                    DrawingHelper.WriteText(g, Me.NoItemsMessage, f, ContentAlignment.MiddleCenter, VALBEVEXEnums.TextRendering.ClearType, System.Drawing.SystemColors.ControlText, myRec)
                     bm.Dispose()
                     g.Dispose()
                     f.Dispose()

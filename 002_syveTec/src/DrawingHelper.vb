@@ -4,7 +4,7 @@ Imports System.Drawing.Imaging
 ''' <summary>
 ''' Drawing helpers of the syveTec controls: gradients, watermark pictures and aligned text.
 ''' </summary>
-Public Class GS
+Public Class DrawingHelper
 
     Public Shared Sub PaintGradientRectangle(ByVal g As Graphics, ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer, ByVal Color1 As Color, ByVal Color2 As Color, ByVal Mode As LinearGradientMode)
         If w < 1 OrElse h < 1 Then Return
