@@ -1,7 +1,6 @@
 Imports System.Text
 Imports System.Text.RegularExpressions
 Imports System.Net.Sockets
-Imports POPinator.syveTec
 Imports POPinator.myEnums
 Imports POPinator.Main
 Imports POPinator.Tools

@@ -1,6 +1,3 @@
-Imports syveTec.MessageBox
-Imports MainLibrary.Settings
-Imports MainLibrary.ErrorBox
 Imports System.Windows.Forms
 
 
@@ -106,9 +103,6 @@ Partial Public Class frmMails
 
 #End Region
 
-
-#Region "mail.Read"
-#End Region
 
 
 End Class

@@ -6,10 +6,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class frmMails
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
     Private Sub initForm()
 
         setImages()
@@ -225,7 +221,7 @@ Partial Public Class frmMails
         lvw1.EndUpdate()
         lvwInUse = False
 
-        If CInt(XPanderDetails.Tag) = 1 Then
+        If CInt(XPanderDetails.Tag) = myEnums.DetailStatus.eMail Then
             If Not lvw1.FocusedItem Is Nothing Then
                 lvw1.EnsureVisible(lvw1.FocusedItem.Index)
                 showMailDetail(CType(lvw1.FocusedItem.Tag, clsEMail))
@@ -414,7 +410,7 @@ Partial Public Class frmMails
     End Sub
 
     Private Sub UpdateKontoDetails(ByVal KontoID As String)
-        If CInt(XPanderDetails.Tag) <> 0 Then
+        If CInt(XPanderDetails.Tag) <> myEnums.DetailStatus.Konto Then
             Exit Sub
         End If
 

@@ -5,10 +5,6 @@ Imports System.Drawing.Bitmap
 
 Imports syveTec
 Imports syveTec.clsRes
-Imports syveTec.clsFunc
-Imports syveTec.clsString
-Imports syveTec.clsMath
-Imports syveTec.clsFile
 
 Imports MainLibrary
 Imports syveTec.VALBEVEXUserControl

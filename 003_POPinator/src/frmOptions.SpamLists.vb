@@ -1,6 +1,3 @@
-Imports syveTec.Functions
-Imports POPinator.MainLibrary
-Imports POPinator.MainLibrary.Functions
 Imports syveTec
 Imports syveTec.OSMessage
 Imports syveTec.OSMessages
