@@ -5,7 +5,7 @@ Imports syveTec.VALBEVEXUserControl
 Partial Public Class frmMails
     Inherits System.Windows.Forms.Form
 
-#Region "Menu"
+#Region " Windows Form Designer generated code "
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container

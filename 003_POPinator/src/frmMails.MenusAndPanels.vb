@@ -275,7 +275,7 @@ Partial Public Class frmMails
 
 #Region " General Buttons "
 
-#Region " HoverGradientButton1 "
+#Region " btn_ReadAll "
 
     Private Sub btn_ReadAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ReadAll.Click, mnuDatei_ReadAll.Click
         Me.StartKontenabfrage("")
@@ -283,7 +283,7 @@ Partial Public Class frmMails
 
 #End Region
 
-#Region " HoverGradientButton2 "
+#Region " btn_DelAll "
 
     Private Sub btn_DelAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_DelAll.Click, mnuDatei_Del.Click
         If Not XPanderKonten.IsExpanded Then XPanderKonten.Expand()
@@ -303,7 +303,7 @@ Partial Public Class frmMails
 
 #End Region
 
-#Region " HoverGradientButton3 "
+#Region " btn_OpenClient "
 
     Private Sub btn_OpenClient_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_OpenClient.Click, mnuDatei_Client.Click
         Dim DefaultEmailClient As String = Tools.GetDefaultEMailClient
@@ -320,7 +320,7 @@ Partial Public Class frmMails
 
 #End Region
 
-#Region " Button4 "
+#Region " btn_Option "
 
     Private Sub btn_Option_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Option.Click, mnuExtras_Option.Click
         Main.OpenOption()
